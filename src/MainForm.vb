@@ -46,7 +46,7 @@ Public Class MainForm
         objReader.Close()
 
         If IO.Directory.Exists(gSavePath) = False Then
-            gSavePath = Application.StartupPath & "\CaptureData"
+            gSavePath = IO.Path.Combine(Application.StartupPath, "CaptureData")
         End If
 
     End Sub
@@ -93,13 +93,13 @@ Public Class MainForm
             gr.Dispose()
 
             If gImageFormat = "PNG" Then
-                myBitmap.Save(gSavePath & "\" & strFile & ".png", System.Drawing.Imaging.ImageFormat.Png)
+                myBitmap.Save(IO.Path.Combine(gSavePath, strFile & ".png"), System.Drawing.Imaging.ImageFormat.Png)
             ElseIf gImageFormat = "GIF" Then
-                myBitmap.Save(gSavePath & "\" & strFile & ".gif", System.Drawing.Imaging.ImageFormat.Gif)
+                myBitmap.Save(IO.Path.Combine(gSavePath, strFile & ".gif"), System.Drawing.Imaging.ImageFormat.Gif)
             ElseIf gImageFormat = "JPEG" Then
-                myBitmap.Save(gSavePath & "\" & strFile & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                myBitmap.Save(IO.Path.Combine(gSavePath, strFile & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
             ElseIf gImageFormat = "BMP" Then
-                myBitmap.Save(gSavePath & "\" & strFile & ".bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+                myBitmap.Save(IO.Path.Combine(gSavePath, strFile & ".bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
             End If
             ' This runs even when gImageFormat matches none of the four formats, but not when Save
             ' throws.
