@@ -1,5 +1,3 @@
-Imports System.Linq
-
 ' The forms share GlobalModule and setting.ini, and the key presses go to one X display: one test at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -27,20 +25,12 @@ Module Desktop
     ''' <summary>
     ''' Writes setting.ini and shows a main window that has read it and ticked.
     ''' </summary>
-    Function ShowMain(ParamArray setting As String()) As MainForm
+    Function ShowMain(setting As String()) As MainForm
         File.WriteAllLines(SettingPath, setting)
         Dim main As New MainForm
         main.Show()
         Pump(400)
         Return main
-    End Function
-
-    ''' <summary>
-    ''' Double-clicks the main window and returns the Setting window that opens.
-    ''' </summary>
-    Function OpenSettings(main As Form) As SettingForm
-        Click(main, "--repeat 2 --delay 80")
-        Return Application.OpenForms.OfType(Of SettingForm).Single()
     End Function
 
     ''' <summary>

@@ -1,6 +1,3 @@
-Imports System.Drawing.Imaging
-Imports System.Linq
-
 Public Class MainFormTests
 
     <Fact>

@@ -1,84 +1,80 @@
-Imports System.Linq
-
 Public Class SettingFormTests
     Implements IDisposable
 
     Private ReadOnly Folder As String = NewFolder()
     Private ReadOnly Setting As String() = SettingLines(Keys.F12, "pre_", 7, "_suf", 3, "JPEG", Folder)
+    Private ReadOnly Main As MainForm = ShowMain(Setting)
+    Private ReadOnly Window As SettingForm
+
+    ''' <summary>
+    ''' Each test starts with the Setting window that a double-click on the main window opens.
+    ''' </summary>
+    Sub New()
+        Click(Main, "--repeat 2 --delay 80")
+        Window = Application.OpenForms.OfType(Of SettingForm).Single()
+    End Sub
 
     <Fact>
     Sub DoubleClickOpensSettingsAtTheMainWindowWithCurrentValues()
-        Dim main As MainForm = ShowMain(Setting)
-        Dim form As SettingForm = OpenSettings(main)
-        Assert.Same(main, form.Owner)
-        Assert.Equal(main.Location, form.Location)
+        Assert.Same(Main, Window.Owner)
+        Assert.Equal(Main.Location, Window.Location)
         Assert.Equal({"F12", "pre_", "7", "3", "_suf", "JPEG", Folder},
-                     {form.CaptureKeyTextBox.Text, form.PrefixTextBox.Text, form.StartIndexTextBox.Text, CStr(form.DigitComboBox.SelectedItem),
-                      form.SuffixTextBox.Text, CStr(form.ImageFormatComboBox.SelectedItem), form.SavePathTextBox.Text})
+                     {Window.CaptureKeyTextBox.Text, Window.PrefixTextBox.Text, Window.StartIndexTextBox.Text, CStr(Window.DigitComboBox.SelectedItem),
+                      Window.SuffixTextBox.Text, CStr(Window.ImageFormatComboBox.SelectedItem), Window.SavePathTextBox.Text})
     End Sub
 
     <Fact>
     Sub KeyPressedInTheKeyBoxBecomesTheCaptureKey()
-        Dim main As MainForm = ShowMain(Setting)
-        Dim form As SettingForm = OpenSettings(main)
-        Click(form.CaptureKeyTextBox)
+        Click(Window.CaptureKeyTextBox)
         Xdo("keydown q")
-        Assert.Equal("F12", form.CaptureKeyTextBox.Text)
+        Assert.Equal("F12", Window.CaptureKeyTextBox.Text)
         Xdo("keyup q")
-        Assert.Equal("Q", form.CaptureKeyTextBox.Text)
+        Assert.Equal("Q", Window.CaptureKeyTextBox.Text)
         Assert.Equal(Keys.Q, CType(gCaptureKey, Keys))
     End Sub
 
     <Fact>
     Sub StartIndexTakesOnlyDigitsAndBackspace()
-        Dim main As MainForm = ShowMain(Setting)
-        Dim form As SettingForm = OpenSettings(main)
-        form.StartIndexTextBox.Text = ""
-        Click(form.StartIndexTextBox)
+        Window.StartIndexTextBox.Text = ""
+        Click(Window.StartIndexTextBox)
         Xdo("type 4a2")
-        Assert.Equal("42", form.StartIndexTextBox.Text)
+        Assert.Equal("42", Window.StartIndexTextBox.Text)
         Xdo("key BackSpace")
-        Assert.Equal("4", form.StartIndexTextBox.Text)
+        Assert.Equal("4", Window.StartIndexTextBox.Text)
     End Sub
 
     <Fact>
     Sub SaveWritesSettingIniAndShowsTheNewNextFileName()
-        Dim main As MainForm = ShowMain(Setting)
-        Dim form As SettingForm = OpenSettings(main)
-        form.PrefixTextBox.Text = "new_"
-        form.StartIndexTextBox.Text = "42"
-        form.DigitComboBox.SelectedItem = "5"
-        form.SuffixTextBox.Text = ""
-        form.ImageFormatComboBox.SelectedItem = "BMP"
-        Click(form.SaveButton)
-        Assert.True(form.IsDisposed)
+        Window.PrefixTextBox.Text = "new_"
+        Window.StartIndexTextBox.Text = "42"
+        Window.DigitComboBox.SelectedItem = "5"
+        Window.SuffixTextBox.Text = ""
+        Window.ImageFormatComboBox.SelectedItem = "BMP"
+        Click(Window.SaveButton)
+        Assert.True(Window.IsDisposed)
         Assert.Equal(SettingLines(Keys.F12, "new_", 42, "", 5, "BMP", Folder), ReadSettingLines())
-        Assert.Equal("Next file name：new_00042", main.NextIndexLabel.Text)
+        Assert.Equal("Next file name：new_00042", Main.NextIndexLabel.Text)
     End Sub
 
     <Fact>
     Sub SaveWithEmptyStartIndexOrMissingFolderShowsEachErrorAndSavesNothing()
-        Dim main As MainForm = ShowMain(Setting)
-        Dim form As SettingForm = OpenSettings(main)
-        form.PrefixTextBox.Text = "changed_"
-        form.StartIndexTextBox.Text = ""
-        Assert.Equal(1, ClickClosingBoxes(form.SaveButton))
-        form.SavePathTextBox.Text = "/no/such/folder"
-        Assert.Equal(2, ClickClosingBoxes(form.SaveButton))
-        form.StartIndexTextBox.Text = "8"
-        Assert.Equal(1, ClickClosingBoxes(form.SaveButton))
-        Assert.False(form.IsDisposed)
+        Window.PrefixTextBox.Text = "changed_"
+        Window.StartIndexTextBox.Text = ""
+        Assert.Equal(1, ClickClosingBoxes(Window.SaveButton))
+        Window.SavePathTextBox.Text = "/no/such/folder"
+        Assert.Equal(2, ClickClosingBoxes(Window.SaveButton))
+        Window.StartIndexTextBox.Text = "8"
+        Assert.Equal(1, ClickClosingBoxes(Window.SaveButton))
+        Assert.False(Window.IsDisposed)
         Assert.Equal(Setting, ReadSettingLines())
         Assert.Equal("pre_", gPrefixText)
     End Sub
 
     <Fact>
     Sub CancelClosesWithoutSaving()
-        Dim main As MainForm = ShowMain(Setting)
-        Dim form As SettingForm = OpenSettings(main)
-        form.PrefixTextBox.Text = "changed_"
-        Click(form.CancellButton)
-        Assert.True(form.IsDisposed)
+        Window.PrefixTextBox.Text = "changed_"
+        Click(Window.CancellButton)
+        Assert.True(Window.IsDisposed)
         Assert.Equal(Setting, ReadSettingLines())
         Assert.Equal("pre_", gPrefixText)
     End Sub
