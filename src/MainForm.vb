@@ -101,12 +101,13 @@ Public Class MainForm
             ElseIf gImageFormat = "BMP" Then
                 myBitmap.Save(IO.Path.Combine(gSavePath, strFile & ".bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
             End If
+            myBitmap.Dispose()
             ' This runs even when gImageFormat matches none of the four formats, but not when Save
             ' throws.
             gStartIndex += 1
             TotalCapture += 1
         Catch ex As Exception
-
+            MessageBox.Show("キャプチャを保存できませんでした。" & vbCrLf & ex.Message, "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class

@@ -69,7 +69,7 @@ Public Class SettingForm
         ' message.
         Dim StateError As Boolean = True
 
-        If Me.StartIndexTextBox.Text = "" Then
+        If Integer.TryParse(Me.StartIndexTextBox.Text, Nothing) = False Then
             MessageBox.Show("開始番号を入力してください。", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
             StateError = False
         End If

@@ -57,9 +57,9 @@ Module Desktop
     End Sub
 
     ''' <summary>
-    ''' Clicks the button and closes every message box it shows; returns how many it showed.
+    ''' Runs the action and closes every message box it shows; returns how many it showed.
     ''' </summary>
-    Function ClickClosingBoxes(button As Button) As Integer
+    Function BoxesClosedDuring(action As Action) As Integer
         Dim boxes As Integer = 0
         Using closer As New Timer With {.Interval = 100}
             AddHandler closer.Tick, Sub()
@@ -69,7 +69,7 @@ Module Desktop
                                         Next
                                     End Sub
             closer.Start()
-            button.PerformClick()
+            action()
         End Using
         Return boxes
     End Function

@@ -25,7 +25,7 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Sub HeldKeyCapturesTheWindowAreaOnce()
+    Sub HeldKeyCapturesTheWindowAreaOnceAndReportsAFailedSave()
         Dim folder As String = NewFolder()
         Using main As MainForm = ShowMain(SettingLines(Keys.F12, "cap_", 7, "_x", 3, "PNG", folder))
             Press("F12")
@@ -37,6 +37,9 @@ Public Class MainFormTests
             End Using
             Assert.Equal("Next file name：cap_008_x", main.NextIndexLabel.Text)
             Assert.Equal("Total capture：0001", main.TotalCaptureLabel.Text)
+            Directory.Delete(folder, True)
+            Assert.Equal(1, BoxesClosedDuring(Sub() Press("F12")))
+            Assert.Equal("Next file name：cap_008_x", main.NextIndexLabel.Text)
         End Using
     End Sub
 

@@ -57,14 +57,17 @@ Public Class SettingFormTests
     End Sub
 
     <Fact>
-    Sub SaveWithEmptyStartIndexOrMissingFolderShowsEachErrorAndSavesNothing()
+    Sub SaveWithEmptyOrTooLargeStartIndexOrMissingFolderShowsEachErrorAndSavesNothing()
         Window.PrefixTextBox.Text = "changed_"
         Window.StartIndexTextBox.Text = ""
-        Assert.Equal(1, ClickClosingBoxes(Window.SaveButton))
+        Assert.Equal(1, BoxesClosedDuring(AddressOf Window.SaveButton.PerformClick))
         Window.SavePathTextBox.Text = "/no/such/folder"
-        Assert.Equal(2, ClickClosingBoxes(Window.SaveButton))
+        Assert.Equal(2, BoxesClosedDuring(AddressOf Window.SaveButton.PerformClick))
         Window.StartIndexTextBox.Text = "8"
-        Assert.Equal(1, ClickClosingBoxes(Window.SaveButton))
+        Assert.Equal(1, BoxesClosedDuring(AddressOf Window.SaveButton.PerformClick))
+        Window.SavePathTextBox.Text = Folder
+        Window.StartIndexTextBox.Text = "12345678901"
+        Assert.Equal(1, BoxesClosedDuring(AddressOf Window.SaveButton.PerformClick))
         Assert.False(Window.IsDisposed)
         Assert.Equal(Setting, ReadSettingLines())
         Assert.Equal("pre_", gPrefixText)
