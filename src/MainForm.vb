@@ -6,13 +6,13 @@ Public Class MainForm
 
     Private Sub MainForm_DoubleClick(sender As Object, e As EventArgs) Handles Me.DoubleClick
 
-        Dim frm2 As SettingForm = New SettingForm
-        frm2.Owner = Me
-        frm2.Location = Me.Location
-        frm2.Show()
+        Dim frmSetting As SettingForm = New SettingForm
+        frmSetting.Owner = Me
+        frmSetting.Location = Me.Location
+        frmSetting.Show()
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ReadSettingFile()
         Timer.Enabled = True
         Timer.Start()
