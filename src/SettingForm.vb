@@ -67,19 +67,19 @@ Public Class SettingForm
 
         ' True while every check passes; both checks run so each failing entry shows its own
         ' message.
-        Dim StateError As Boolean = True
+        Dim InputValid As Boolean = True
 
         If Integer.TryParse(Me.StartIndexTextBox.Text, Nothing) = False Then
             MessageBox.Show("開始番号を入力してください。", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            StateError = False
+            InputValid = False
         End If
 
         If System.IO.Directory.Exists(Me.SavePathTextBox.Text) = False Then
             MessageBox.Show("保存先を確認してください。", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            StateError = False
+            InputValid = False
         End If
 
-        If StateError = False Then
+        If InputValid = False Then
             Exit Sub
         End If
 
@@ -90,7 +90,7 @@ Public Class SettingForm
         gImageFormat = CStr(Me.ImageFormatComboBox.SelectedItem)
         gSavePath = Me.SavePathTextBox.Text
 
-        Me.WriterSettingFile()
+        Me.WriteSettingFile()
         Me.Close()
     End Sub
 
@@ -98,11 +98,11 @@ Public Class SettingForm
     ''' Overwrites the file with one "name,value" line per setting in Shift_JIS; gCaptureKey is
     ''' written as its integer key code.
     ''' </summary>
-    Public Sub WriterSettingFile()
+    Public Sub WriteSettingFile()
 
-        Dim SettingFistPath As String = Application.StartupPath & "\setting.ini"
+        Dim SettingFilePath As String = Application.StartupPath & "\setting.ini"
 
-        Dim sw As New StreamWriter(SettingFistPath, False, System.Text.Encoding.GetEncoding("shift_jis"))
+        Dim sw As New StreamWriter(SettingFilePath, False, System.Text.Encoding.GetEncoding("shift_jis"))
 
         sw.WriteLine("gCaptureKey," & gCaptureKey)
         sw.WriteLine("gPrefixText," & gPrefixText)
